@@ -8,9 +8,9 @@ Namespace Cylaza.Sysatro.CAS.Domain
 
         ' Appends an entry to the log file named by the setting "LogFile" (an application path).
         Public Sub AddToLogFile(ByVal message As String, ByVal ex As Exception, ByVal detail As String, ByVal source As String)
-            Dim path As String = HostingEnvironment.MapPath(ConfigurationManager.AppSettings("LogFile"))
-            Directory.CreateDirectory(System.IO.Path.GetDirectoryName(path))
-            File.AppendAllText(path, String.Join(" | ", Now.ToString("yyyy-MM-dd HH:mm:ss"), message, detail, source, ex.ToString()) & Environment.NewLine)
+            Dim logFile As String = HostingEnvironment.MapPath(ConfigurationManager.AppSettings("LogFile"))
+            Directory.CreateDirectory(Path.GetDirectoryName(logFile))
+            File.AppendAllText(logFile, String.Join(" | ", Now.ToString("yyyy-MM-dd HH:mm:ss"), message, detail, source, ex.ToString()) & Environment.NewLine)
         End Sub
 
     End Class
