@@ -8,7 +8,7 @@ Namespace Cylaza.Sysatro.CAS.Domain
         Public Function GetAllPharmacy() As DataTable
             Dim dt As New DataTable()
             Using con As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("CAS").ConnectionString)
-                Dim da As New NpgsqlDataAdapter("SELECT PHC_NAME, OU_CODE FROM PHARMACY ORDER BY PHC_NAME", con)
+                Dim da As New NpgsqlDataAdapter("SELECT PHC_NAME, OU_CODE FROM PHARMACY", con)
                 da.Fill(dt)
             End Using
             Return dt
