@@ -11,9 +11,9 @@ Partial Class DS_DisplaySystemHome
             ' Rights are checked on the first request only.
             CheckUserRights()
             'CHECK CREDENTIALS
+            'LOAD DYNAMIC DATA
+            LoadOutLets()
         End If
-        'LOAD DYNAMIC DATA
-        LoadOutLets()
     End Sub
 
 #End Region

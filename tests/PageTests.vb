@@ -50,10 +50,18 @@ Public Class PageTests
     <Fact>
     Sub OutletsListEveryPharmacyUnderSelect()
         Execute("INSERT INTO PHARMACY VALUES (@p0, @p1), (@p2, @p3)", Code & "A", "North " & Code, Code & "B", "South " & Code)
-        Dim items As List(Of String) = Outlets(GetPage("src/displaysystemhome.aspx"))
+        Dim html As String = GetPage("src/displaysystemhome.aspx")
+        Dim items As List(Of String) = Outlets(html)
         Assert.Equal("0=--Select--", items(0))
         Assert.Contains(Code & "A=North " & Code, items)
         Assert.Contains(Code & "B=South " & Code, items)
+        ' The outlet that the user picks stays chosen when the page posts back.
+        Dim form As Dictionary(Of String, String) = Regex.Matches(html, "<input type=""hidden"" name=""([^""]*)"" id=""[^""]*"" value=""([^""]*)""").Cast(Of Match)().ToDictionary(Function(m) m.Groups(1).Value, Function(m) m.Groups(2).Value)
+        form("DdlOutLet") = Code & "B"
+        Using client As New HttpClient()
+            html = client.PostAsync(Site & "src/displaysystemhome.aspx", New FormUrlEncodedContent(form)).Result.Content.ReadAsStringAsync().Result
+        End Using
+        Assert.Contains("<option selected=""selected"" value=""" & Code & "B"">", html)
     End Sub
 
     <Fact>
