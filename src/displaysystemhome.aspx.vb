@@ -23,8 +23,7 @@ Partial Class DS_DisplaySystemHome
     Sub CheckUserRights()
         Try
             Dim objMenuBll As New MenuBLL()
-            Dim dt As New DataTable()
-            dt = objMenuBll.GetUserMenuData(Session("HoCode"), Session("UserCode"), Session("UserName"), "TV", "E", "")
+            Dim dt As DataTable = objMenuBll.GetUserMenuData(Session("HoCode"), Session("UserCode"), Session("UserName"), "TV", "E", "")
             If dt.Rows.Count > 0 Then
                 ' A section becomes visible only when its menu ID appears in the user's rights.
                 ' Removing the inline display style reveals the section, so each div is assumed to
@@ -52,8 +51,7 @@ Partial Class DS_DisplaySystemHome
 #Region "--- Bind Outlet Dropdownlist data ---"
     Private Sub LoadOutLets()
         Dim objTVDisplaySystemBLL As New TVDisplaySystemBLL()
-        Dim dtOutLets As New DataTable()
-        dtOutLets = objTVDisplaySystemBLL.GetAllPharmacy()
+        Dim dtOutLets As DataTable = objTVDisplaySystemBLL.GetAllPharmacy()
         DdlOutLet.DataSource = dtOutLets
         DdlOutLet.DataTextField = "PHC_NAME"
         DdlOutLet.DataValueField = "OU_CODE"
